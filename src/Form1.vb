@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 Imports System.IO
+Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' The application's only window. It keeps the journal path in path.txt, copies the journal to a
@@ -28,6 +29,10 @@ Public Class Form1
     ''' </summary>
     Dim AppDir As String
     Dim OleDbConnection1 As OleDbConnection = New OleDbConnection
+    ''' <summary>
+    ''' The copy of the journal that Parse rewrites and ImportJournal reads.
+    ''' </summary>
+    Dim SourceTextFile As String
 
     ''' <summary>
     ''' Windows Forms and the common file dialogs need a single-threaded apartment.
@@ -166,6 +171,46 @@ Public Class Form1
         MessageBox.Show("Non-duplicate journal entries added from " & labPath.Text & ".", "Get New Entries", MessageBoxButtons.OK, MessageBoxIcon.Information)
         sr.Close()
         sr = Nothing
+    End Sub
+
+    ''' <summary>
+    ''' Rewrites SourceTextFile, which holds the whole journal as one line of HTML, as one line per
+    ''' entry: its date, a tab and its text. Tags cut the journal into pieces; a piece ending in
+    ''' "(Day N)" is a date, and the pieces after it, up to the next date, are its text.
+    ''' </summary>
+    Private Sub Parse()
+        '############################################################
+        '###               PARSE JOURNAL SUBROUTINE
+        '############################################################
+        Dim lnum As Integer = FreeFile()
+        Dim ltextinput As String = ""
+        Dim lpiece As String
+        Dim ldate As String = ""
+        Dim lentry As String = ""
+
+        FileOpen(lnum, SourceTextFile, OpenMode.Input)
+        Do Until EOF(lnum)
+            ltextinput = ltextinput & LineInput(lnum)
+        Loop
+        FileClose(lnum)
+
+        lnum = FreeFile()
+        FileOpen(lnum, SourceTextFile, OpenMode.Output)
+
+        For Each lpiece In Regex.Split(ltextinput, "<[^>]*>")
+            lpiece = Trim(Replace(System.Net.WebUtility.HtmlDecode(lpiece), vbTab, " "))
+            If Regex.IsMatch(lpiece, "\(Day \d+\)$") Then
+                ' A date ends the entry before it; text before the first date is dropped.
+                If lentry <> "" Then PrintLine(lnum, ldate & vbTab & lentry)
+                ldate = lpiece
+                lentry = ""
+            ElseIf lpiece <> "" And ldate <> "" Then
+                lentry = Trim(lentry & " " & lpiece)
+            End If
+        Next
+        If lentry <> "" Then PrintLine(lnum, ldate & vbTab & lentry)
+
+        FileClose(lnum)
     End Sub
 
     Private Sub btnSetFileLoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetFileLoc.Click
