@@ -481,6 +481,7 @@ Partial Class Form1
         '
         'OleDbDataAdapter1
         '
+        Me.OleDbDataAdapter1.ContinueUpdateOnError = True
         Me.OleDbDataAdapter1.DeleteCommand = Me.OleDbCommand5
         Me.OleDbDataAdapter1.InsertCommand = Me.OleDbCommand6
         Me.OleDbDataAdapter1.SelectCommand = Me.OleDbCommand7

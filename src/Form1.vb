@@ -152,8 +152,8 @@ Public Class Form1
         ' Update dataset
         Try
 
-            ' An exception ends the update at the failing row and is ignored; the message below
-            ' appears either way.
+            ' ContinueUpdateOnError skips the rows the database refuses, the entries it already
+            ' holds, and writes the rest; the message below appears either way.
             OleDbDataAdapter1.Update(DsDataSet2)
         Catch ex As Exception
             'Do Nothing
