@@ -51,11 +51,10 @@ Public Class Form1
             Dim Changes As dsDataSet
 
             ' Only modified rows are tested; added or deleted rows alone get the "No changes"
-            ' message. When it passes, GetChanges carries every pending change.
+            ' message. When it passes, Update writes every pending change.
             If DsDataSet2.HasChanges(DataRowState.Modified) Then
-                ' Update accepts the changes on the copy returned by GetChanges, not on
-                ' DsDataSet2, whose rows keep their pending state.
-                OleDbDataAdapter1.Update(DsDataSet2.GetChanges)
+                ' Update accepts the changes on DsDataSet2 itself, so nothing saved stays pending.
+                OleDbDataAdapter1.Update(DsDataSet2)
                 MsgBox("Changes saved successfully.", MsgBoxStyle.OKOnly, "Save Changes")
             Else
                 MsgBox("No changes to save.", MsgBoxStyle.OKOnly, "Save Changes")
