@@ -47,9 +47,7 @@ Public Class JobTests
             Assert.Equal({"Non-duplicate journal entries added from " & session.JournalFile & "."}, session.Messages)
             Assert.Equal({1S, 1S, 3S}, session.Rows().Select(Function(row) row("DayOfEntry")))
 
-            session.Rows()(2)("DoneFlag") = True
-            session.Rows()(2)("Notes") = "Ask at the guild"
-            session.Click(session.Form.btnSave, "OK")
+            MarkDone(session, 2, "Ask at the guild")
 
             File.WriteAllText(session.JournalFile, Session.Journal(Session.Three.Concat({"20 Last Seed (Day 5)", "I found the ring.", "21 Last Seed (Day 12)", "Kill the rats."}).ToArray()))
             session.Start()
@@ -163,9 +161,7 @@ Public Class JobTests
     <Fact>
     Public Sub SaveAsDelimitedText_WritesTheFilteredEntriesByDay()
         Using session As Session = Imported()
-            session.Rows()(2)("DoneFlag") = True
-            session.Rows()(2)("Notes") = "done"
-            session.Click(session.Form.btnSave, "OK")
+            MarkDone(session, 2, "done")
             session.Form.cmbFilter.SelectedIndex = 1
 
             Dim report As String = Path.Combine(session.Folder, "report.txt")
@@ -177,15 +173,22 @@ Public Class JobTests
     <Fact>
     Public Sub SaveAsFormattedText_WritesEachEntryReadably()
         Using session As Session = Imported()
-            session.Rows()(0)("DoneFlag") = True
-            session.Rows()(0)("Notes") = "See Caius"
-            session.Click(session.Form.btnSave, "OK")
+            MarkDone(session, 0, "See Caius")
 
             Dim report As String = Path.Combine(session.Folder, "report.txt")
             session.Click(session.Form.btnSaveAsFormattedText, report, "OK")
             Assert.StartsWith("16 Last Seed (Day 1)" & vbTab & vbTab & vbTab & vbLf & "I have been released from prison." & vbLf & vbLf &
                               "16 Last Seed (Day 1)" & vbTab & "DONE" & vbTab & vbTab & vbLf & "Fargoth asked me to find his ring." & vbLf & "Note: See Caius" & vbLf & vbLf, File.ReadAllText(report))
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Marks the row done with a note, as the grid does, and saves it.
+    ''' </summary>
+    Private Sub MarkDone(session As Session, index As Integer, note As String)
+        session.Rows()(index)("DoneFlag") = True
+        session.Rows()(index)("Notes") = note
+        session.Click(session.Form.btnSave, "OK")
     End Sub
 
     ''' <summary>
