@@ -50,11 +50,12 @@ Public Class Form1
         Try
             Dim Changes As dsDataSet
 
-            ' Only modified rows are tested; added or deleted rows alone get the "No changes"
-            ' message. When it passes, Update writes every pending change.
-            If DsDataSet2.HasChanges(DataRowState.Modified) Then
+            ' Modified, added and deleted rows are all pending changes that Update writes.
+            If DsDataSet2.HasChanges() Then
                 ' Update accepts the changes on DsDataSet2 itself, so nothing saved stays pending.
+                ' ContinueUpdateOnError leaves the rows the database refuses pending, in error.
                 OleDbDataAdapter1.Update(DsDataSet2)
+                If DsDataSet2.HasErrors Then Throw New DataException(DsDataSet2.TabDelimJournal.GetErrors()(0).RowError)
                 MsgBox("Changes saved successfully.", MsgBoxStyle.OKOnly, "Save Changes")
             Else
                 MsgBox("No changes to save.", MsgBoxStyle.OKOnly, "Save Changes")
@@ -88,6 +89,7 @@ Public Class Form1
         Dim intCount As Integer = 0
         Dim strfield As String
         Dim dsRecs As New DataSet
+        Dim blnFailed As Boolean = False
         Dim sr As StreamReader = New StreamReader(SourceTextFile)
 
         ' Create DataSet
@@ -140,22 +142,30 @@ Public Class Form1
             ' Add row to dataset
             NTable.Rows.Add(NRow)
         End While
+        sr.Close()
+        sr = Nothing
 
         Try
-            ' A failing Merge is ignored and the import goes on with whatever was merged.
+            ' A failing Merge is shown, and the import goes on with whatever was merged.
             DsDataSet2.Merge(NewRecords)
         Catch ex As Exception
-            'Do Nothing
+            MsgBox(ex.ToString())
+            blnFailed = True
         End Try
 
         ' Update dataset
         Try
 
-            ' ContinueUpdateOnError skips the rows the database refuses, the entries it already
-            ' holds, and writes the rest; the message below appears either way.
+            ' ContinueUpdateOnError skips the rows the database refuses and writes the rest. A
+            ' refused row whose entry the database holds is a duplicate; any other was not stored.
             OleDbDataAdapter1.Update(DsDataSet2)
+            Dim dvHeld As New DataView(DsDataSet2.TabDelimJournal, "", "EntryDate, Entry", DataViewRowState.Unchanged)
+            For Each NRow In DsDataSet2.TabDelimJournal.GetErrors()
+                If dvHeld.Find(New Object() {NRow("EntryDate"), NRow("Entry")}) < 0 Then Throw New DataException(NRow.RowError)
+            Next
         Catch ex As Exception
-            'Do Nothing
+            MsgBox(ex.ToString())
+            blnFailed = True
         End Try
 
         ' Recomputes DayOfEntry for every row from the text after "(Day" in EntryDate, dropping
@@ -167,9 +177,7 @@ Public Class Form1
         ' Reloading after Clear shows the days computed in the database and drops any merged rows
         ' the database did not take.
         OleDbDataAdapter1.Fill(DsDataSet2)
-        MessageBox.Show("Non-duplicate journal entries added from " & labPath.Text & ".", "Get New Entries", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        sr.Close()
-        sr = Nothing
+        If Not blnFailed Then MessageBox.Show("Non-duplicate journal entries added from " & labPath.Text & ".", "Get New Entries", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
     ''' <summary>
@@ -462,22 +470,30 @@ Public Class Form1
                 fileName = OpenFileDialog1.FileName
 
                 If fileName <> "" Then
-                    ' The database is emptied before ReadXml runs, so a file that fails to load
-                    ' leaves it empty.
+                    ' The file is read before the database is emptied, so one that fails to load
+                    ' leaves both as they were.
+                    Dim dsXml As DataSet = DsDataSet2.Clone()
+                    Try
+                        dsXml.ReadXml(fileName)
+                    Catch ex As Exception
+                        MsgBox(ex.ToString())
+                        Exit Sub
+                    End Try
                     Dim OleDbCommand1 As OleDbCommand = New OleDbCommand("DELETE TabDelimJournal.* " & "FROM TabDelimJournal", OleDbConnection1)
                     OleDbCommand1.ExecuteNonQuery()
                     DsDataSet2.Clear()
-                    ' Rows read from plain XML arrive as Added, so the Update below inserts all of
-                    ' them.
-                    DsDataSet2.ReadXml(fileName)
+                    ' Rows read from plain XML arrive as Added and Merge keeps their state, so the
+                    ' Update below inserts all of them.
+                    DsDataSet2.Merge(dsXml)
 
                     Try
+                        ' ContinueUpdateOnError leaves the rows the database refuses pending, in error.
                         OleDbDataAdapter1.Update(DsDataSet2)
+                        If DsDataSet2.HasErrors Then Throw New DataException(DsDataSet2.TabDelimJournal.GetErrors()(0).RowError)
+                        MessageBox.Show(fileName & " loaded.", "Load from XML", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     Catch ex As Exception
-                        'Do Nothing
+                        MsgBox(ex.ToString())
                     End Try
-
-                    MessageBox.Show(fileName & " loaded.", "Load from XML", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
             End If
         End If
@@ -485,7 +501,7 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The uppercase caption marks unsaved modified rows, the same test btnSave_Click uses.
+    ''' The uppercase caption marks unsaved modified rows; btnSave_Click also saves added and deleted ones.
     ''' </summary>
     Private Sub DataGrid1_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGrid1.CurrentCellChanged
         '############################################################

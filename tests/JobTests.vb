@@ -56,6 +56,16 @@ Public Class JobTests
             Assert.Equal({1S, 1S, 3S, 5S, 12S}, rows.Select(Function(row) row("DayOfEntry")))
             Assert.Equal({False, False, True, False, False}, rows.Select(Function(row) row("DoneFlag")))
             Assert.Equal("Ask at the guild", rows(2)("Notes"))
+
+            Using refuse As Common.DbCommand = session.Form.OleDbConnection2.CreateCommand()
+                refuse.CommandText = "CREATE TRIGGER Refuse BEFORE INSERT ON TabDelimJournal BEGIN SELECT RAISE(ABORT, 'refused'); END"
+                refuse.ExecuteNonQuery()
+            End Using
+            File.WriteAllText(session.JournalFile, Session.Journal(Session.Three.Concat({"20 Last Seed (Day 5)", "I found the ring.", "21 Last Seed (Day 12)", "Kill the rats.", "22 Last Seed (Day 13)", "Not stored."}).ToArray()))
+            session.Start()
+            session.Click(session.Form.btnImport, "OK")
+            Assert.Contains("refused", Assert.Single(session.Messages))
+            Assert.Equal(5, session.Rows().Length)
         End Using
     End Sub
 
@@ -83,7 +93,15 @@ Public Class JobTests
             Assert.Equal({"No changes to save."}, session.Messages)
             Assert.Equal("Save Changes", session.Form.btnSave.Text)
 
+            session.Rows()(2).Delete()
+            session.Click(session.Form.btnSave, "OK")
+            Assert.Equal({"Changes saved successfully."}, session.Messages)
+            session.Form.DsDataSet2.TabDelimJournal.Rows.Add(Nothing, False, "Typed in the grid, where the date is hidden")
+            session.Click(session.Form.btnSave, "OK")
+            Assert.DoesNotContain("Changes saved successfully.", Assert.Single(session.Messages))
+
             session.Start()
+            Assert.Equal(2, session.Rows().Length)
             Assert.Equal("second", session.Rows()(0)("Notes"))
             Assert.True(session.Rows()(1)("DoneFlag"))
         End Using
@@ -151,6 +169,16 @@ Public Class JobTests
 
         Using session As New Session(Session.Journal("1 Hearthfire (Day 40)", "Another game."))
             session.Click(session.Form.btnImport, "OK")
+            Dim broken As String = Path.Combine(session.Folder, "broken.xml")
+            File.WriteAllText(broken, "<dsDataSet><TabDelimJournal><Entry>Cut off")
+            session.Click(session.Form.btnLoadXML, "Yes", broken, "OK")
+            session.Start()
+            Assert.Equal("Another game.", Assert.Single(session.Rows())("Entry"))
+            File.WriteAllText(broken, "<dsDataSet xmlns=""http://www.tempuri.org/dsDataSet.xsd""><TabDelimJournal><Entry>No date</Entry></TabDelimJournal></dsDataSet>")
+            session.Click(session.Form.btnLoadXML, "Yes", broken, "OK")
+            Assert.DoesNotContain(broken & " loaded.", session.Messages)
+            Assert.Equal(2, session.Messages.Count)
+
             session.Click(session.Form.btnLoadXML, "Yes", xml, "OK")
             session.Start()
             Assert.Equal({"Fargoth asked me to find his ring.", "I have been released from prison.", "Caius told me to join the Fighters Guild."}, session.Rows().Select(Function(row) row("Entry")))
