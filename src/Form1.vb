@@ -48,8 +48,6 @@ Public Class Form1
         '############################################################
 
         Try
-            Dim Changes As dsDataSet
-
             ' Modified, added and deleted rows are all pending changes that Update writes.
             If DsDataSet2.HasChanges() Then
                 ' Update accepts the changes on DsDataSet2 itself, so nothing saved stays pending.
@@ -85,10 +83,9 @@ Public Class Form1
         '############################################################
         Dim NewRecords As DataSet = New DataSet
         Dim NRow As DataRow
-        Dim NTable As DataTable = New DataTable
+        Dim NTable As DataTable
         Dim intCount As Integer = 0
         Dim strfield As String
-        Dim dsRecs As New DataSet
         Dim blnFailed As Boolean = False
         Dim sr As StreamReader = New StreamReader(SourceTextFile)
 
@@ -224,7 +221,6 @@ Public Class Form1
         '############################################################
         '###               SET JOURNAL PATH BUTTON
         '############################################################
-        Dim lpath As String
         Dim lnum As Integer = FreeFile()
         Dim ltextinput As String
 
@@ -404,11 +400,9 @@ Public Class Form1
         '############################################################
         Dim OleDbCommand1 As OleDbCommand
         Dim strMessage As String
-        Dim strButtons As String
         Dim strTitle As String
 
         strMessage = "Are you sure you want to delete all of the entries in the current database?"
-        strButtons = "MsgBoxStyle.YesNo"
         strTitle = "Clear Database"
 
         If MessageBox.Show(strMessage, strTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
@@ -451,12 +445,10 @@ Public Class Form1
         '###               LOAD FROM XML BUTTON
         '############################################################
         Dim strMessage As String
-        Dim strButtons As String
         Dim strTitle As String
         Dim fileName As String
 
         strMessage = "Are you sure you want to clear the current database and load data from an XML file?"
-        strButtons = "MsgBoxStyle.YesNo"
         strTitle = "Load from XML"
 
         If MessageBox.Show(strMessage, strTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = DialogResult.Yes Then
@@ -576,15 +568,9 @@ Public Class Form1
         '############################################################
 
         Dim FileNumber As Long
-        Dim index As Integer
-        Const EI_BOOLEAN_FALSE As Integer = 0
         Const EI_BOOLEAN_TRUE As Integer = -1
-        Dim lcd As Short
         Dim rstOC As OleDbCommand
         Dim lstr As String
-        Dim i As Integer
-
-        index = 0
 
         ' Open the file.
         FileNumber = FreeFile()
@@ -606,7 +592,7 @@ Public Class Form1
         While rstOR.Read()
 
             If Not rstOR.IsDBNull(4) Then
-                lstr = lstr & CStr(rstOR.GetInt16(4)) & vbTab
+                lstr = lstr & rstOR.GetInt16(4) & vbTab
             Else : lstr = lstr & vbTab
             End If
             If Not rstOR.IsDBNull(0) Then
@@ -663,15 +649,9 @@ Public Class Form1
         '############################################################
 
         Dim FileNumber As Long
-        Dim index As Integer
-        Const EI_BOOLEAN_FALSE As Integer = 0
         Const EI_BOOLEAN_TRUE As Integer = -1
-        Dim lcd As Short
         Dim rstOC As OleDbCommand
         Dim lstr As String
-        Dim i As Integer
-
-        index = 0
 
         ' Open the file.
         FileNumber = FreeFile()
