@@ -398,7 +398,7 @@ Public Class Form1
         '############################################################
         '###               CLEAR DATABASE BUTTON
         '############################################################
-        Dim OleDbCommand1 As OleDbCommand
+        Dim DbComDeleteAll As OleDbCommand
         Dim strMessage As String
         Dim strTitle As String
 
@@ -410,8 +410,8 @@ Public Class Form1
 
             ' Deletes in the database directly; Clear then empties memory without marking rows
             ' deleted, so no later Update repeats the delete. Unsaved grid edits are lost.
-            OleDbCommand1 = New OleDbCommand("DELETE TabDelimJournal.* " & "FROM TabDelimJournal", OleDbConnection1)
-            OleDbCommand1.ExecuteNonQuery()
+            DbComDeleteAll = New OleDbCommand("DELETE TabDelimJournal.* " & "FROM TabDelimJournal", OleDbConnection1)
+            DbComDeleteAll.ExecuteNonQuery()
             DsDataSet2.Clear()
             MessageBox.Show("Database cleared.", "Clear Database", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -471,8 +471,8 @@ Public Class Form1
                         MsgBox(ex.ToString())
                         Exit Sub
                     End Try
-                    Dim OleDbCommand1 As OleDbCommand = New OleDbCommand("DELETE TabDelimJournal.* " & "FROM TabDelimJournal", OleDbConnection1)
-                    OleDbCommand1.ExecuteNonQuery()
+                    Dim DbComDeleteAll As OleDbCommand = New OleDbCommand("DELETE TabDelimJournal.* " & "FROM TabDelimJournal", OleDbConnection1)
+                    DbComDeleteAll.ExecuteNonQuery()
                     DsDataSet2.Clear()
                     ' Rows read from plain XML arrive as Added and Merge keeps their state, so the
                     ' Update below inserts all of them.
