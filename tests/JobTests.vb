@@ -1,5 +1,5 @@
 ''' <summary>
-''' One test a job, each run in the window as its user runs it.
+''' One test for each thing the window does, run as its user runs it.
 ''' </summary>
 Public Class JobTests
 
@@ -123,7 +123,7 @@ Public Class JobTests
     Public Sub Filter_SwitchesTheGridBetweenTheViews()
         Using session As Session = Imported()
             For Each view As DataView In {session.Form.dvDone, session.Form.dvNotDone, session.Form.dvAll}
-                session.Form.cmbFilter.SelectedIndex = (session.Form.cmbFilter.SelectedIndex + 1) Mod 3
+                session.Form.cmbFilter.SelectedIndex = (session.Form.cmbFilter.SelectedIndex + 1) Mod session.Form.cmbFilter.Items.Count
                 session.Form.cmbFilter.GetType().GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(session.Form.cmbFilter, {EventArgs.Empty})
                 Assert.Same(view, session.Form.DataGrid1.DataSource)
             Next

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The rules and error paths that the jobs rest on.
+''' The journal parsing, and the prompts for the journal that refuse a file of another name.
 ''' </summary>
 Public Class RuleTests
 
